@@ -1,0 +1,11 @@
+' RibbonDesignTimeConstants supplies string paths to several CodeDom serializers
+' used in .designer.vb file when compiling Ribbon File Designer.
+Module DesignTimeConstants
+    ''' <summary>
+    ''' These are assembly-qualified names. The version and public key token must match the
+    ''' installed Office tools designer assembly, or the ribbon designer cannot resolve the type.
+    ''' </summary>
+    Public Const RibbonTypeSerializer As String = "Microsoft.VisualStudio.Tools.Office.Ribbon.Serialization.RibbonTypeCodeDomSerializer, Microsoft.VisualStudio.Tools.Office.Designer, Version=10.0.0.0, Culture=neutral, PublicKeyToken=b03f5f7f11d50a3a"
+    Public Const RibbonBaseTypeSerializer As String = "System.ComponentModel.Design.Serialization.TypeCodeDomSerializer, System.Design"
+    Public Const RibbonDesigner As String = "Microsoft.VisualStudio.Tools.Office.Ribbon.Design.RibbonDesigner, Microsoft.VisualStudio.Tools.Office.Designer, Version=10.0.0.0, Culture=neutral, PublicKeyToken=b03f5f7f11d50a3a"
+End Module
