@@ -37,7 +37,7 @@ Public Class progress
         t.Start()
         ' Pump messages until the send thread ends so the busy animation keeps drawing and the
         ' dialog stays open; Close runs only after sending finishes.
-        Do Until t.ThreadState = Threading.ThreadState.Stopped
+        Do While t.IsAlive
             Windows.Forms.Application.DoEvents()
         Loop
         Me.Close()
