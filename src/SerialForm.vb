@@ -10,12 +10,14 @@ Public Class SerialForm
         End If
     End Sub
 
-    Private Sub SerialForm_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        ' Without a right serial the form only hides and returns None, so Ribbon1_Load asks again.
-        If Me.DialogResult <> Windows.Forms.DialogResult.OK Then
-            e.Cancel = True
-            Me.DialogResult = Windows.Forms.DialogResult.None
-            Me.Hide()
+    ''' <summary>
+    ''' Returns OK only after a right serial. Closed without one it returns None, which Mono's
+    ''' ShowDialog would turn into Cancel, so Ribbon1_Load asks again.
+    ''' </summary>
+    Public Shadows Function ShowDialog() As Windows.Forms.DialogResult
+        If MyBase.ShowDialog() = Windows.Forms.DialogResult.OK Then
+            Return Windows.Forms.DialogResult.OK
         End If
-    End Sub
+        Return Windows.Forms.DialogResult.None
+    End Function
 End Class
