@@ -35,6 +35,7 @@ Namespace Microsoft.Office.Tools.Ribbon
         Public ReadOnly Property Items As New List(Of RibbonComponent)
     End Class
 
+    ''' <summary>A box and a button group hold their items as a group does.</summary>
     Public Class RibbonBox
         Inherits RibbonGroup
     End Class

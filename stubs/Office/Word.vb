@@ -39,7 +39,7 @@ Namespace Microsoft.Office.Interop.Word
     Public Class Tables
         Private ReadOnly list As New List(Of Table)
 
-        ''' <summary>Word counts tables from 1.</summary>
+        ''' <summary>Word counts tables from 1; a plain text document has none.</summary>
         Public Function Item(ByVal index As Integer) As Table
             Return list(index - 1)
         End Function
