@@ -57,7 +57,11 @@ Public Class JobTests
         SaveSetting("SoltaVex", "config", "serial", "wrong")
         Dim asked = 0
         dialogs.Answer = Sub(form)
-                             Dim serial As SerialForm = form
+                             Dim serial = TryCast(form, SerialForm)
+                             If serial Is Nothing Then
+                                 form.Close()
+                                 Return
+                             End If
                              asked += 1
                              If asked = 1 Then
                                  serial.SerialTextBox.Text = "not the serial"
@@ -195,11 +199,8 @@ Public Class JobTests
 
             server.Kill()
             Dim mail = server.StandardOutput.ReadToEnd()
-            Assert.Equal(4, mail.Split({"END MESSAGE"}, StringSplitOptions.None).Length - 1)
-            Assert.Equal(2, mail.Split({"To: a@example.com"}, StringSplitOptions.None).Length - 1)
-            Assert.Equal(2, mail.Split({"To: b@example.com"}, StringSplitOptions.None).Length - 1)
-            Assert.Equal(4, mail.Split({"Subject: Minutes"}, StringSplitOptions.None).Length - 1)
-            Assert.Equal(4, mail.Split({"filename=report.txt"}, StringSplitOptions.None).Length - 1)
+            Dim times = Function(text As String) mail.Split({text}, StringSplitOptions.None).Length - 1
+            Assert.Equal({4, 2, 2, 4, 4}, {times("END MESSAGE"), times("To: a@example.com"), times("To: b@example.com"), times("Subject: Minutes"), times("filename=report.txt")})
         End Using
         Assert.Equal(Enumerable.Repeat("The document was succesfully shared!", 2), dialogs.Messages)
         Assert.Equal({"alice", "example.com", "secret", "127.0.0.1", port.ToString(), "False", "a@example.com ; b@example.com", "Minutes"}, shown)
