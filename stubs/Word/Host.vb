@@ -12,7 +12,7 @@ Module Host
     Sub Main(ByVal args As String())
         Dim path As String = If(args.Length > 0, args(0), "")
         Dim app As New Microsoft.Office.Interop.Word.Application(New Document(path))
-        Dim window As New Form With {.Text = If(path.Length > 0, path, app.ActiveDocument.FullName) & " - Word", .Width = 1000, .Height = 600}
+        Dim window As New Form With {.Text = app.ActiveDocument.FullName & " - Word", .Width = 1000, .Height = 600}
         Dim text As New TextBox With {.Multiline = True, .Dock = DockStyle.Fill, .ScrollBars = ScrollBars.Vertical, .HideSelection = False}
         If path.Length > 0 Then text.Text = IO.File.ReadAllText(path)
         AddHandler text.TextChanged, Sub() app.ActiveDocument.Saved = False
