@@ -11,6 +11,8 @@ Module Module1
             For Each f In fileList
                 If f <> "" Then
                     tempFileName = System.IO.Path.GetTempPath() & FileIO.FileSystem.GetName(f)
+                    ' A document kept in the temp folder itself is its own copy.
+                    If tempFileName = f Then Continue For
                     If FileIO.FileSystem.FileExists(tempFileName) Then
                         FileIO.FileSystem.DeleteFile(tempFileName)
                     End If
@@ -23,8 +25,9 @@ Module Module1
             ' been sent the document.
             For Each s As String In strTo
 
-                Dim objMessage As New Net.Mail.MailMessage(New Net.Mail.MailAddress(strFrom.Trim), _
-                                                  New Net.Mail.MailAddress(s))
+                ' Disposing the attachments lets go of the temp copies, sent or not.
+                Using objMessage As New Net.Mail.MailMessage(New Net.Mail.MailAddress(strFrom.Trim), _
+                                                  New Net.Mail.MailAddress(s)), attachments = objMessage.Attachments
 
                 objMessage.BodyEncoding = System.Text.Encoding.Default
 
@@ -45,7 +48,7 @@ Module Module1
                     End If
                 Next
 
-                Dim oSmtpClient As New Net.Mail.SmtpClient
+                Using oSmtpClient As New Net.Mail.SmtpClient
 
                 oSmtpClient.Host = SMTPSetting.host
                 oSmtpClient.Port = SMTPSetting.port
@@ -55,6 +58,8 @@ Module Module1
                 oSmtpClient.Credentials = New System.Net.NetworkCredential(SMTPSetting.User, SMTPSetting.Pass)
 
                 oSmtpClient.Send(objMessage)
+                End Using
+                End Using
 
             Next
 

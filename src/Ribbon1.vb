@@ -9,6 +9,8 @@ Public Class Ribbon1
     ''' per instance.
     ''' </summary>
     Dim SyncT As New Thread(AddressOf SyncKey)
+    Dim SyncUI As SynchronizationContext
+    Dim SyncedSelection As String
 
     Private Sub Ribbon1_Close(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Close
         ' The polling loop in SyncKey never exits on its own. Closing the ribbon is what stops it.
@@ -62,7 +64,9 @@ Public Class Ribbon1
 
 
         ReconstructTodoData()
-        ' Started after the list is restored. From then on it writes EditBox1 every 100 ms.
+        ' Started after the list is restored. From then on it checks the selection every 100 ms
+        ' on this thread, the ribbon's.
+        SyncUI = New WindowsFormsSynchronizationContext()
         SyncT.Start()
     End Sub
 
@@ -83,18 +87,22 @@ Public Class Ribbon1
 
 
     ''' <summary>
-    ''' Copies the current selection into the keyword box every 100 ms. Exceptions are swallowed so
-    ''' the loop keeps running, for example while no document is open.
+    ''' Copies the selection into the keyword box when it changes, checked every 100 ms on the
+    ''' ribbon's thread, so a typed keyword stays until the selection changes. Exceptions are
+    ''' swallowed so the loop keeps running, for example while no document is open.
     ''' </summary>
     Private Sub SyncKey()
         While True
-            Try
-                If Not (Globals.ThisAddIn.Application.ActiveDocument Is Nothing) Then
-                    Globals.Ribbons.Ribbon1.EditBox1.Text = Globals.ThisAddIn.Application.Selection.Text
-                End If
-            Catch ex As Exception
+            SyncUI.Post(Sub()
+                            Try
+                                If Not (Globals.ThisAddIn.Application.ActiveDocument Is Nothing) AndAlso Globals.ThisAddIn.Application.Selection.Text <> SyncedSelection Then
+                                    SyncedSelection = Globals.ThisAddIn.Application.Selection.Text
+                                    Globals.Ribbons.Ribbon1.EditBox1.Text = SyncedSelection
+                                End If
+                            Catch ex As Exception
 
-            End Try
+                            End Try
+                        End Sub, Nothing)
             Thread.Sleep(100)
         End While
     End Sub
@@ -200,15 +208,13 @@ Public Class Ribbon1
                 todostring &= vbNewLine
             End If
         Next
-        ' ASCII encoding turns non-ASCII characters into '?', so such labels do not survive a
-        ' save.
-        Dim oorspr = System.Convert.ToBase64String(System.Text.Encoding.ASCII.GetBytes(todostring))
+        Dim oorspr = System.Convert.ToBase64String(System.Text.Encoding.UTF8.GetBytes(todostring))
         Call SaveSetting("RenteLor Software", "config", "todo_wordpowerpack", oorspr)
     End Sub
     Sub ReconstructTodoData()
         ' An empty setting decodes to "", which yields a single empty entry that the length check
         ' skips.
-        Dim backToOriginal As String = System.Text.Encoding.ASCII.GetString(System.Convert.FromBase64String(GetSetting("RenteLor Software", "config", "todo_wordpowerpack", "")))
+        Dim backToOriginal As String = System.Text.Encoding.UTF8.GetString(System.Convert.FromBase64String(GetSetting("RenteLor Software", "config", "todo_wordpowerpack", "")))
 
         For Each item As String In backToOriginal.Split(New String() {vbNewLine}, StringSplitOptions.None)
             ' Empty lines are skipped. A label that contained a line break comes back as several

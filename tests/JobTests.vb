@@ -104,15 +104,22 @@ Public Class JobTests
     Sub KeywordFollowsTheSelectionUntilTheRibbonCloses()
         Dim ribbon = Start()
         Dim selection = Globals.ThisAddIn.Application.Selection
+        ' The ribbon's thread handles its messages meanwhile, as Word's would.
+        Dim shows = Function(keyword As String, milliseconds As Integer) Threading.SpinWait.SpinUntil(Function()
+                                                                                                          Windows.Forms.Application.DoEvents()
+                                                                                                          Return ribbon.EditBox1.Text = keyword
+                                                                                                      End Function, milliseconds)
 
         selection.Text = "power words"
-        Assert.True(Threading.SpinWait.SpinUntil(Function() ribbon.EditBox1.Text = "power words", 2000))
+        Assert.True(shows("power words", 2000))
+        ribbon.EditBox1.Text = "typed words"
+        Assert.False(shows("power words", 300))
 
         ribbon.PerformClose()
-        Threading.Thread.Sleep(300)
+        shows("", 300)
         selection.Text = "other words"
-        Threading.Thread.Sleep(300)
-        Assert.Equal("power words", ribbon.EditBox1.Text)
+        Assert.False(shows("other words", 300))
+        Assert.Equal("typed words", ribbon.EditBox1.Text)
     End Sub
 
     <Fact>
@@ -128,19 +135,19 @@ Public Class JobTests
     Sub ToDoListAddsDeletesClearsAndComesBack()
         Dim labels = Function(toDo As Ribbon1) toDo.DropDown1.Items.Select(Function(item) item.Label)
         Dim ribbon = Start()
-        For Each task In {"one", "two", "three"}
+        For Each task In {"one", "two", "café"}
             ribbon.EditBox2.Text = task
             ribbon.Button10.PerformClick()
         Next
 
         ribbon.Button12.PerformClick()
-        Assert.Equal({"one", "two", "three"}, labels(ribbon))
+        Assert.Equal({"one", "two", "café"}, labels(ribbon))
         ribbon.DropDown1.SelectedItemIndex = 1
         ribbon.Button12.PerformClick()
-        Assert.Equal({"one", "three"}, labels(ribbon))
+        Assert.Equal({"one", "café"}, labels(ribbon))
 
         Dim again = Start()
-        Assert.Equal({"one", "three"}, labels(again))
+        Assert.Equal({"one", "café"}, labels(again))
         again.Button11.PerformClick()
         Assert.Empty(labels(Start()))
     End Sub
@@ -206,6 +213,8 @@ Public Class JobTests
         Assert.Equal({"alice", "example.com", "secret", "127.0.0.1", port.ToString(), "False", "a@example.com ; b@example.com", "Minutes"}, shown)
         Assert.NotEqual("secret", GetSetting("RenteLor Software", "auth", "3"))
         Assert.False(Windows.Forms.Application.OpenForms.Cast(Of Form)().Any(Function(form) form.Visible))
+        ' The sent copy is let go: nothing holds it open.
+        IO.File.Open(IO.Path.Combine(IO.Path.GetTempPath(), "report.txt"), IO.FileMode.Open, IO.FileAccess.ReadWrite, IO.FileShare.None).Dispose()
     End Sub
 
     <Fact>
@@ -214,9 +223,13 @@ Public Class JobTests
         Assert.Equal({"Please save the document first, before sending!"}, dialogs.Messages)
         Assert.Empty(dialogs.Shown.OfType(Of LoginForm1)())
 
+        ' A document saved in the temp folder itself, where the copies to send are made.
+        Dim document = IO.Path.Combine(IO.Path.GetTempPath(), Guid.NewGuid().ToString() & ".txt")
+        IO.File.WriteAllText(document, "the report")
         dialogs.Answer = Sharing(FreePort(), New List(Of String))
-        Start(SavedDocument()).Button1.PerformClick()
+        Start(document).Button1.PerformClick()
         Assert.Equal(2, dialogs.Messages.Count)
         Assert.EndsWith("Make sure credentials are correct, ISP is not blocking the port and smtp is enabled in your webmail!", dialogs.Messages(1))
+        Assert.Equal("the report", IO.File.ReadAllText(document))
     End Sub
 End Class
