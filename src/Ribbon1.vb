@@ -169,9 +169,9 @@ Public Class Ribbon1
 
     Private Sub Button9_Click(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
 
-        Dim twitter = New Social_Media()
-        twitter.ShowInTaskbar = True
-        twitter.ShowDialog()
+        Dim socialMedia = New Social_Media()
+        socialMedia.ShowInTaskbar = True
+        socialMedia.ShowDialog()
     End Sub
     Private Sub Button10_Click(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs)
         Dim keeper As TableSerializing = New TableSerializing(Globals.ThisAddIn.Application.ActiveDocument.Tables.Item(1))
@@ -179,9 +179,9 @@ Public Class Ribbon1
 
 
     Private Sub Button10_Click_1(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles Button10.Click
-        Dim checkBox1 As RibbonDropDownItem = Globals.Factory.GetRibbonFactory().CreateRibbonDropDownItem()
-        checkBox1.Label = EditBox2.Text
-        DropDown1.Items.Add(checkBox1)
+        Dim todoItem As RibbonDropDownItem = Globals.Factory.GetRibbonFactory().CreateRibbonDropDownItem()
+        todoItem.Label = EditBox2.Text
+        DropDown1.Items.Add(todoItem)
 
         SaveTodoData()
 
@@ -228,9 +228,9 @@ Public Class Ribbon1
     End Sub
 
     Private Sub Button9_Click_1(ByVal sender As System.Object, ByVal e As Microsoft.Office.Tools.Ribbon.RibbonControlEventArgs) Handles Button9.Click
-        Dim twitter = New Social_Media()
-        twitter.ShowInTaskbar = True
-        twitter.ShowDialog()
+        Dim socialMedia = New Social_Media()
+        socialMedia.ShowInTaskbar = True
+        socialMedia.ShowDialog()
     End Sub
 
 End Class
