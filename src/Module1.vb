@@ -40,11 +40,9 @@ Module Module1
                 objMessage.IsBodyHtml = True
 
                 For Each AttachFile In fileList
-                    Dim at As System.Net.Mail.Attachment
                     If AttachFile <> "" Then
                         tempFileName = System.IO.Path.GetTempPath() & FileIO.FileSystem.GetName(AttachFile)
-                        at = New System.Net.Mail.Attachment(tempFileName)
-                        objMessage.Attachments.Add(at)
+                        objMessage.Attachments.Add(New System.Net.Mail.Attachment(tempFileName))
                     End If
                 Next
 

@@ -203,7 +203,7 @@ Public Class Ribbon1
         Dim todostring As String = ""
         For Each item As RibbonDropDownItem In DropDown1.Items
             ' Items are joined by vbNewLine with no trailing separator.
-            todostring &= (item.Label)
+            todostring &= item.Label
             If (DropDown1.Items.IndexOf(item) < DropDown1.Items.Count - 1) Then
                 todostring &= vbNewLine
             End If

@@ -46,7 +46,7 @@ Public Class progress
 
     Private Sub sendDelegate()
         Dim app As Microsoft.Office.Interop.Word.Application
-        app = (Globals.ThisAddIn.Application)
+        app = Globals.ThisAddIn.Application
         ' SMTPset must be assigned before the button is clicked.
         Dim fromEmail As String = Me.SMTPset.email & "@" & Me.SMTPset.domain
         Dim tos As String = Me.TextBox1.Text.Replace(" ", "")
